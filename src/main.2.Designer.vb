@@ -1,0 +1,53 @@
+Partial Class main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MarkerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DecimalPointToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents XAxisToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents YAxisToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents DataColumn6 As System.Data.DataColumn
+    Friend WithEvents FileNameToolStripMenuItem11 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripTextBox5 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem11 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Timer5 As System.Windows.Forms.Timer
+    Friend WithEvents NewStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataColumn7 As System.Data.DataColumn
+    Friend WithEvents DataColumn8 As System.Data.DataColumn
+    Friend WithEvents DataColumn9 As System.Data.DataColumn
+    Friend WithEvents DataColumn10 As System.Data.DataColumn
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents RepeatTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents AutostopTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents RemarksLabel As System.Windows.Forms.Label
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents CheckBox7 As System.Windows.Forms.CheckBox
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
+    Friend WithEvents BaudRateToolStripMenuItem600 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BaudRateToolStripMenuItem1200 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BaudRateToolStripMenuItem2400 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BaudRateToolStripMenuItem4800 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BaudRateToolStripMenuItem9600 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BaudRateToolStripMenuItem14400 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BaudRateToolStripMenuItem19200 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BaudRateToolStripMenuItem28800 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BaudRateToolStripMenuItem38400 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ParityToolStripMenuItemNone As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ParityToolStripMenuItemOdd As System.Windows.Forms.ToolStripMenuItem
+End Class
