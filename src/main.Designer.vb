@@ -826,8 +826,8 @@ Partial Class main
         '
         'BindingSource1
         '
-        Me.BindingSource1.DataMember = "Table1"
         Me.BindingSource1.DataSource = Me.DataSet1
+        Me.BindingSource1.DataMember = "Table1"
         '
         'DataSet1
         '
