@@ -1,0 +1,96 @@
+Imports System.Threading
+
+''' <summary>
+''' Runs a test on a thread of its own, as the program's UI thread: My.Forms keeps one main form
+''' per thread, so each test gets a new main form, made and shown as the program makes it.
+''' </summary>
+Module Ui
+
+    Public Sub Run(ByVal body As Action(Of main))
+        Dim failure As Exception = Nothing
+        Dim t As New Thread(Sub()
+                                Try
+                                    ' Each test starts from the default settings.
+                                    Dim settings = WindowsApplication1.My.MySettings.Default
+                                    For Each p As Configuration.SettingsProperty In settings.Properties
+                                        settings(p.Name) = Convert.ChangeType(p.DefaultValue, p.PropertyType, Globalization.CultureInfo.InvariantCulture)
+                                    Next
+                                    Dim f As main = WindowsApplication1.My.MyProject.Forms.main
+                                    f.Show()
+                                    Pump(0.2)
+                                    Try
+                                        body(f)
+                                    Finally
+                                        For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                            open.Dispose()
+                                        Next
+                                    End Try
+                                Catch ex As Exception
+                                    failure = ex
+                                End Try
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        If Not t.Join(120000) Then Throw New TimeoutException("The test did not end; a window may be waiting for an answer.")
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>Lets the form handle its messages and timers for the given seconds.</summary>
+    Public Sub Pump(ByVal seconds As Double)
+        Dim until As Date = Now.AddSeconds(seconds)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(5)
+        Loop While Now < until
+    End Sub
+
+    ''' <summary>Pumps until the condition holds, for at most the given seconds.</summary>
+    Public Function PumpUntil(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Double = 10) As Boolean
+        Dim until As Date = Now.AddSeconds(seconds)
+        Do Until condition()
+            If Now > until Then Return False
+            Application.DoEvents()
+            Thread.Sleep(5)
+        Loop
+        Return True
+    End Function
+
+    ''' <summary>Answers the next modal window of the given type as a user would, once it is shown.</summary>
+    Public Sub WhenShown(Of T As Form)(ByVal answer As Action(Of T))
+        Dim handler As EventHandler = Nothing
+        handler = Sub(sender, e)
+                      Dim shown As T = TryCast(Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) TypeOf x Is T), T)
+                      If shown Is Nothing OrElse Not shown.Visible Then Return
+                      RemoveHandler Application.Idle, handler
+                      answer(shown)
+                  End Sub
+        AddHandler Application.Idle, handler
+    End Sub
+
+    ''' <summary>Raises a control's event through its own On... method, as a key press or a drop-down does.</summary>
+    Public Sub Raise(ByVal target As Object, ByVal onMethod As String, ByVal args As EventArgs)
+        target.GetType().GetMethod(onMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
+    End Sub
+
+    ''' <summary>Types one key into a box: its KeyPress handlers run, and the character goes in unless handled.</summary>
+    Public Sub TypeKey(ByVal box As TextBox, ByVal key As Char)
+        Dim e As New KeyPressEventArgs(key)
+        Raise(box, "OnKeyPress", e)
+        If Not e.Handled AndAlso key <> vbCr AndAlso key <> ControlChars.Back Then box.Text &= key
+    End Sub
+
+    ''' <summary>The text of a message box: Mono's draws it, so it is read from the form's own fields.</summary>
+    Public Function MessageText(ByVal box As Form) As String
+        Return String.Join(" ", box.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(box))))
+    End Function
+
+    ''' <summary>Points the balance stand-in at a data file of the test's own, and sets its line settings.</summary>
+    Public Sub Balance(ByVal settings As String, ParamArray readings() As String)
+        Dim path As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllLines(path, readings)
+        Environment.SetEnvironmentVariable("BALANCE_DATA", path)
+        Environment.SetEnvironmentVariable("BALANCE_SETTINGS", settings)
+        Environment.SetEnvironmentVariable("BALANCE_PORT", "COM1")
+    End Sub
+
+End Module
