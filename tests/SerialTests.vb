@@ -88,4 +88,113 @@ Public Class SerialTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub CommandIsSentOnceOrRepeatedAndEnterAddsItToTheList()
+        Ui.Balance("2400,Even,7", "ST,+00012.34  g")
+        Ui.Run(Sub(f)
+                   f.ComboBox1.Text = "SI"
+                   Ui.Raise(f.ComboBox1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                   Assert.Contains("SI", f.ComboBox1.Items.Cast(Of String))
+                   f.ComboBox1.Text = "Q"
+                   f.RepeatTextBox.Text = "0.2"
+                   f.CheckBox1.Checked = True
+                   f.Button1.PerformClick()
+                   Assert.True(Ui.PumpUntil(Function() Rows(f) >= 3))
+                   f.Button1.PerformClick()
+                   Dim count As Integer = Rows(f)
+                   Ui.Pump(0.5)
+                   Assert.Equal(count, Rows(f))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SecondsAndMinutesBoxesTakeDigitsCommaAndPointAndEnterKeepsOnlyNumbers()
+        Ui.Run(Sub(f)
+                   For Each box In {f.RepeatTextBox, f.AutostopTextBox}
+                       box.Text = ""
+                       For Each key In "0a,-5"
+                           Ui.TypeKey(box, key)
+                       Next
+                       Assert.Equal("0,5", box.Text)
+                       Ui.TypeKey(box, vbCr)
+                       Assert.Equal("0.5", box.Text)
+                       box.Text = "1..5"
+                       Ui.TypeKey(box, vbCr)
+                       Assert.Equal("0.5", box.Text)
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AutoStopStopsLoggingAfterTheMinutesInItsBox()
+        Ui.Balance("2400,Even,7", "ST,+00012.34  g")
+        Ui.Run(Sub(f)
+                   f.CheckBox2.Checked = True
+                   f.AutostopTextBox.Text = "0.01"
+                   f.Button1.PerformClick()
+                   Assert.True(f.SerialPort1.IsOpen)
+                   Assert.True(Ui.PumpUntil(Function() Not f.SerialPort1.IsOpen, 5))
+                   Assert.Equal("Start", f.Button1.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BaudRateScanFindsTheBalanceSettingsChecksAndSavesThem()
+        Ui.Balance("38400,Odd,7", "ST,+00012.34  g")
+        Ui.Run(Sub(f)
+                   Dim said As String = Nothing
+                   Ui.WhenShown(Of FormProgressBar)(Sub(p)
+                                                        said = p.Label2.Text
+                                                        p.Button1.PerformClick()
+                                                    End Sub, Function(p) p.Button1.Text = "OK")
+                   Assert.True(Ui.PumpUntil(Function() f.BaudRateScanToolStripMenuItem.Enabled))
+                   f.BaudRateScanToolStripMenuItem.PerformClick()
+                   Assert.StartsWith("Settings detected.", said)
+                   Assert.True(f.BaudRateToolStripMenuItem38400.Checked)
+                   Assert.False(f.BaudRateToolStripMenuItem2400.Checked)
+                   Assert.True(f.ParityToolStripMenuItemOdd.Checked)
+                   Assert.False(f.ParityToolStripMenuItemEven.Checked)
+                   Assert.Equal(38400.0F, WindowsApplication1.My.MySettings.Default.BaudRate)
+                   Assert.Equal("Odd", WindowsApplication1.My.MySettings.Default.Parity)
+                   Assert.True(f.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BaudRateScanOnAMissingPortSaysItCouldNotOpen()
+        Ui.Balance("2400,Even,7")
+        Ui.Run(Sub(f)
+                   f.COM1ToolStripComboBox1.Items.Clear()
+                   f.COM1ToolStripComboBox1.Items.Add("COM9")
+                   f.COM1ToolStripComboBox1.SelectedIndex = 0
+                   Dim said As String = Nothing
+                   Ui.WhenShown(Of FormProgressBar)(Sub(p)
+                                                        said = p.Label2.Text
+                                                        p.Button1.PerformClick()
+                                                    End Sub, Function(p) p.Button1.Text = "OK")
+                   Assert.True(Ui.PumpUntil(Function() f.BaudRateScanToolStripMenuItem.Enabled))
+                   f.BaudRateScanToolStripMenuItem.PerformClick()
+                   Assert.StartsWith("Could not open COM port.", said)
+                   Assert.True(f.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WrongLineSettingsOpenTheErrorWindowWhichOkCloses()
+        Ui.Balance("9600,None,8", "ST,+00012.34  g")
+        Ui.Run(Sub(f)
+                   f.Button1.PerformClick()
+                   Ui.Pump(1.1)
+                   f.Button6.PerformClick()
+                   Dim errorWindow As Form5 = Nothing
+                   Assert.True(Ui.PumpUntil(Function()
+                                                errorWindow = Application.OpenForms.OfType(Of Form5).FirstOrDefault()
+                                                Return errorWindow IsNot Nothing
+                                            End Function))
+                   Assert.Matches("^\d+:\d\d:\d\d.* Communication Error : Frame", errorWindow.ErrorText1.Text)
+                   errorWindow.Button1.PerformClick()
+                   Assert.False(errorWindow.Visible)
+               End Sub)
+    End Sub
+
 End Class

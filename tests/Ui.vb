@@ -1,5 +1,8 @@
 Imports System.Threading
 
+' The tests share the program's settings and its module-level values, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs a test on a thread of its own, as the program's UI thread: My.Forms keeps one main form
 ''' per thread, so each test gets a new main form, made and shown as the program makes it.
@@ -15,6 +18,9 @@ Module Ui
                                     For Each p As Configuration.SettingsProperty In settings.Properties
                                         settings(p.Name) = Convert.ChangeType(p.DefaultValue, p.PropertyType, Globalization.CultureInfo.InvariantCulture)
                                     Next
+                                    ' Module-level values start as in a new process.
+                                    Class1.DataNum = 0
+                                    Class1.OpForm_F = 0
                                     Dim f As main = WindowsApplication1.My.MyProject.Forms.main
                                     f.Show()
                                     Pump(0.2)
@@ -55,16 +61,16 @@ Module Ui
         Return True
     End Function
 
-    ''' <summary>Answers the next modal window of the given type as a user would, once it is shown.</summary>
-    Public Sub WhenShown(Of T As Form)(ByVal answer As Action(Of T))
-        Dim handler As EventHandler = Nothing
-        handler = Sub(sender, e)
-                      Dim shown As T = TryCast(Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) TypeOf x Is T), T)
-                      If shown Is Nothing OrElse Not shown.Visible Then Return
-                      RemoveHandler Application.Idle, handler
-                      answer(shown)
-                  End Sub
-        AddHandler Application.Idle, handler
+    ''' <summary>Answers the next window of the given type as a user would, once it is shown (and ready, where asked).</summary>
+    Public Sub WhenShown(Of T As Form)(ByVal answer As Action(Of T), Optional ByVal ready As Func(Of T, Boolean) = Nothing)
+        Dim poll As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler poll.Tick, Sub()
+                                  Dim shown As T = Application.OpenForms.OfType(Of T).LastOrDefault()
+                                  If shown Is Nothing OrElse Not shown.Visible OrElse (ready IsNot Nothing AndAlso Not ready(shown)) Then Return
+                                  poll.Dispose()
+                                  answer(shown)
+                              End Sub
+        poll.Start()
     End Sub
 
     ''' <summary>Raises a control's event through its own On... method, as a key press or a drop-down does.</summary>
