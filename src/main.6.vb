@@ -323,8 +323,9 @@ Partial Public Class main
                 .Series("Table1").MarkerStyle = DataVisualization.Charting.MarkerStyle.None
             End If
             ' Row 0 is the header row added by DataGridView_Start, so row 1 is the first reading
-            ' and the time origin. This line is outside any Try, so a table with fewer than two
-            ' rows, or a bad date in row 1, throws here.
+            ' and the time origin. A table with only the header row leaves the series empty. This
+            ' line is outside any Try, so a bad date in row 1 throws here.
+            If DataSet1.Tables("Table1").Rows.Count < 2 Then Exit Sub
             Dim combinedtime1 As DateTime = DateTime.Parse(DataSet1.Tables("Table1").Rows(1)(1) & " " & DataSet1.Tables("Table1").Rows(1)(2))   'dt1＋dt2
 
             colums = DataSet1.Tables("Table1").Rows.Count - 1

@@ -99,4 +99,31 @@ Module Ui
         Environment.SetEnvironmentVariable("BALANCE_PORT", "COM1")
     End Sub
 
+    ''' <summary>Writes readings in the form Data Save writes, with the given separator, and returns the file's path.</summary>
+    Public Function CsvFile(ByVal separator As String, ByVal extension As String, ParamArray values() As String) As String
+        Dim path As String = IO.Path.ChangeExtension(IO.Path.GetTempFileName(), extension)
+        Dim lines As New List(Of String) From {String.Join(separator, {"No.", "Date", "Time", "Header", "Data", "Unit"})}
+        For i As Integer = 0 To values.Length - 1
+            lines.Add(String.Join(separator, {CStr(i + 1), "2026-12-15", "12:00:" & (i * 2).ToString("00"), "ST", values(i), "g"}))
+        Next
+        lines.Add(String.Join(separator, {"Axis", "4", "0", "180", "-5", "50", "1", "9", "0", "1", "1"}))
+        lines.Add("Date" & separator & "2026-12-15 12:00:00")
+        lines.Add("Memo" & separator & "Batch 7")
+        IO.File.WriteAllLines(path, lines)
+        Return path
+    End Function
+
+    ''' <summary>Drops a file on the chart, as a user drags it from a file manager.</summary>
+    Public Sub Drop(ByVal f As main, ByVal path As String)
+        Raise(f.Chart1, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {path}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+    End Sub
+
+    ''' <summary>Answers the edit dialog with the given text, by OK or by Cancel.</summary>
+    Public Sub AnswerEdit(ByVal text As String, Optional ByVal ok As Boolean = True)
+        WhenShown(Of OpForm)(Sub(d)
+                                 d.TextBox1.Text = text
+                                 If ok Then d.Button1.PerformClick() Else d.Button2.PerformClick()
+                             End Sub)
+    End Sub
+
 End Module
