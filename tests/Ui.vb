@@ -126,4 +126,38 @@ Module Ui
                              End Sub)
     End Sub
 
+    ''' <summary>Answers the next message box with the button of the given text; returns what it said through said.</summary>
+    Public Sub AnswerMessage(ByVal button As String, Optional ByVal said As Action(Of String) = Nothing)
+        WhenShown(Of Form)(Sub(box)
+                               said?.Invoke(MessageText(box))
+                               box.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
+                           End Sub, Function(box) box.GetType().Name = "MessageBoxForm")
+    End Sub
+
+    ''' <summary>Answers the next file dialog of Mono's by typing the path and pressing Open or Save.</summary>
+    Public Sub AnswerFileDialog(ByVal dialog As FileDialog, ByVal path As String)
+        WhenShown(Of Form)(Sub(box)
+                               Field(Of ComboBox)(dialog, "fileNameComboBox").Text = path
+                               Field(Of Button)(dialog, "openSaveButton").PerformClick()
+                           End Sub, Function(box) box.GetType().Name = "DialogForm")
+    End Sub
+
+    Public Function Field(Of T)(ByVal owner As Object, ByVal name As String) As T
+        Dim type As Type = owner.GetType()
+        Do Until type.GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) IsNot Nothing
+            type = type.BaseType
+        Loop
+        Return CType(type.GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(owner), T)
+    End Function
+
+    ''' <summary>Starts the balance, sends the command once and stops, leaving one unsaved reading.</summary>
+    Public Sub LogOneReading(ByVal f As main)
+        Balance("2400,Even,7", "ST,+00012.34  g")
+        f.Button1.PerformClick()
+        Pump(0.6)
+        f.Button6.PerformClick()
+        Assert.True(PumpUntil(Function() f.DataSet1.Tables("Table1").Rows.Count = 2))
+        f.Button1.PerformClick()
+    End Sub
+
 End Module
