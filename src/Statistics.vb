@@ -21,7 +21,7 @@ Public Class Statistics
         Dim i1 As Int32
 
         With DataGridView1
-            For rowin = 0 To 7
+            For rowin = 0 To 8
                 .Rows.Add()
             Next
 

@@ -181,6 +181,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
             Using b As New SolidBrush(ForeColor), f As New StringFormat
                 f.Alignment = StringAlignment.Center
                 f.LineAlignment = StringAlignment.Center
+                f.FormatFlags = StringFormatFlags.NoClip
                 g.DrawString(Text, Font, b, box, f)
             End Using
         End Sub

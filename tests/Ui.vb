@@ -65,8 +65,8 @@ Module Ui
     Public Sub WhenShown(Of T As Form)(ByVal answer As Action(Of T), Optional ByVal ready As Func(Of T, Boolean) = Nothing)
         Dim poll As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler poll.Tick, Sub()
-                                  Dim shown As T = Application.OpenForms.OfType(Of T).LastOrDefault()
-                                  If shown Is Nothing OrElse Not shown.Visible OrElse (ready IsNot Nothing AndAlso Not ready(shown)) Then Return
+                                  Dim shown As T = Application.OpenForms.OfType(Of T).LastOrDefault(Function(x) x.Visible AndAlso (ready Is Nothing OrElse ready(x)))
+                                  If shown Is Nothing Then Return
                                   poll.Dispose()
                                   answer(shown)
                               End Sub

@@ -1,0 +1,54 @@
+Imports System.Drawing.Printing
+
+Public Class ReportTests
+
+    <Fact>
+    Public Sub PrintShowsThePrintDialogThenAPreviewWithTheChartPainted()
+        Ui.Run(Sub(f)
+                   Ui.Drop(f, Ui.CsvFile(",", ".csv", "1.0", "40.0", "5.0"))
+                   Dim redPixels As Integer
+                   Dim toPrinter As Boolean
+                   Ui.WhenShown(Of Form)(Sub(box) Ui.Field(Of Button)(f.PrintDialog1, "accept_button").PerformClick(),
+                                         Function(box) box.GetType().Name = "DialogForm")
+                   ' The preview is the program's own stand-in on Mono, so it is reached by name.
+                   Ui.WhenShown(Of Form)(
+                       Sub(preview As Object)
+                           Dim page = CType(Ui.Field(Of PreviewPageInfo())(preview.PrintPreviewControl, "page_infos")(0).Image, Bitmap)
+                           For x As Integer = 0 To page.Width - 1 Step 2
+                               For y As Integer = 0 To page.Height - 1 Step 2
+                                   Dim c As Color = page.GetPixel(x, y)
+                                   If c.R > 200 AndAlso c.G < 80 AndAlso c.B < 80 Then redPixels += 1
+                               Next
+                           Next
+                           AddHandler CType(preview.Document, PrintDocument).EndPrint, Sub(o, ev) toPrinter = TypeOf CType(o, PrintDocument).PrintController Is StandardPrintController
+                           CType(preview.Controls, Control.ControlCollection).OfType(Of Button).Single(Function(b) b.Text = "Print").PerformClick()
+                           preview.Close()
+                       End Sub,
+                       Function(preview As Object) preview.GetType().Name = "PrintPreviewDialog" AndAlso If(Ui.Field(Of PreviewPageInfo())(preview.PrintPreviewControl, "page_infos"), {}).Length > 0)
+                   f.PrintPToolStripMenuItem.PerformClick()
+                   Assert.True(redPixels > 20, "the chart's red line is on the page")
+                   Assert.True(toPrinter, "the preview's Print sends the page to the printer")
+                   Assert.Equal(7, f.Chart1.Series("Table1").MarkerSize)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StatisticsOfTheYColumnAreShownAndCopiedToTheClipboard()
+        Ui.Run(Sub(f)
+                   Ui.Drop(f, Ui.CsvFile(",", ".csv", "1.0", "2.0", "3.0"))
+                   Dim shown As String() = Nothing
+                   Dim copied As String = Nothing
+                   Ui.WhenShown(Of Statistics)(Sub(w)
+                                                   shown = Enumerable.Range(1, 8).Select(Function(r) CStr(w.DataGridView1.Rows(r).Cells(1).Value)).ToArray()
+                                                   w.CopyToolStripMenuItem.PerformClick()
+                                                   copied = Clipboard.GetText()
+                                                   w.Close()
+                                               End Sub)
+                   f.StatisticsToolStripMenuItem.PerformClick()
+                   Assert.Equal({"3", "6.0", "3.0", "1.0", "2.0", "2.0", "1.00", "50.00"}, shown)
+                   Assert.Contains(vbTab & "Total" & vbTab & "6.0" & vbCrLf, copied)
+                   Assert.Contains(vbTab & "CV(%)" & vbTab & "50.00" & vbCrLf, copied)
+               End Sub)
+    End Sub
+
+End Class
