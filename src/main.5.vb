@@ -34,7 +34,6 @@ Partial Public Class main
 
             ElseIf Answer = Windows.Forms.DialogResult.No Then
                 SaveMySettings()
-                Application.Exit()
 
             ElseIf Answer = Windows.Forms.DialogResult.Cancel Then
                 e.Cancel = True
@@ -43,7 +42,6 @@ Partial Public Class main
             End If
         ElseIf FirstClear = 0 Then
             SaveMySettings()
-            Application.Exit()
 
         End If
 

@@ -40,11 +40,11 @@ Partial Public Class main
                             ' This only matches the selection when the selected rows are adjacent.
                             If StartR >= EndR Then
                                 For Idx = 1 To RowCount
-                                    .Rows.RemoveAt(EndR)
+                                    DataSet1.Tables("Table1").Rows.RemoveAt(EndR)
                                 Next
                             ElseIf StartR < EndR Then
                                 For Idx = 1 To RowCount
-                                    .Rows.RemoveAt(StartR)
+                                    DataSet1.Tables("Table1").Rows.RemoveAt(StartR)
                                 Next
                             End If
                         End With
