@@ -105,4 +105,18 @@ Public Class FileTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AxisLineForNumberAxisTakesTheXRangeAndKeepsAYRangeThatIsNotAscending()
+        Ui.Run(Sub(f)
+                   Dim path As String = Ui.CsvFile(",", ".csv", "1.0", "2.5")
+                   IO.File.WriteAllLines(path, IO.File.ReadAllLines(path).Select(Function(l) If(l.StartsWith("Axis"), "Axis,4,0,180,50,-5,1,9,3,2,0", l)))
+                   Ui.Drop(f, path)
+                   Assert.Equal({"1", "9", "0", "100"}, {f.XminiButton.Text, f.XmaxButton.Text, f.YminiButton.Text, f.YmaxButton.Text})
+                   Assert.True(f.ToolStripMenuItem10.Checked)
+                   Assert.True(f.ToolStripMenuItem2.Checked)
+                   Assert.True(f.ToolStripMenuItem3.Checked)
+                   Assert.Equal({1.0, 2.0}, f.Chart1.Series("Table1").Points.Select(Function(p) p.XValue))
+               End Sub)
+    End Sub
+
 End Class

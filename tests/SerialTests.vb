@@ -197,4 +197,24 @@ Public Class SerialTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ParserSplitsHeaderValueUnitAndExtraFieldsOfTheLineFormsItNames()
+        Ui.Balance("2400,Even,7", "ST,+00012.34  g", "+00012.34 g", "EC,E11", "ST,+00001.00;;kg 7 8")
+        Ui.Run(Sub(f)
+                   f.ToolStripMenuItem6.PerformClick()
+                   f.RepeatTextBox.Text = "0.1"
+                   f.CheckBox1.Checked = True
+                   f.Button1.PerformClick()
+                   Assert.True(Ui.PumpUntil(Function() Rows(f) >= 4))
+                   f.Button1.PerformClick()
+                   Dim fields = Function(i As Integer) f.DataSet1.Tables("Table1").Rows(i).ItemArray.Skip(3).Select(Function(v) If(IsDBNull(v), Nothing, CStr(v))).ToArray()
+                   Assert.Equal({"ST", "+00012,34", "g", Nothing, Nothing}, fields(1).Take(5))
+                   Assert.Equal({"", "+00012,34", "g", Nothing, Nothing}, fields(2).Take(5))
+                   Assert.Equal({"EC", "E11", "", Nothing, Nothing}, fields(3).Take(5))
+                   Assert.Equal({"ST", "+00001,00", "kg", "7", "8"}, fields(4).Take(5))
+                   Assert.True(f.DataGridView1.Columns("Data3").Visible)
+                   Assert.False(f.DataGridView1.Columns("Data4").Visible)
+               End Sub)
+    End Sub
+
 End Class
