@@ -25,7 +25,7 @@ Public Class OpForm
                 f.RemarksLabel.Text = value
                 f.Chart1.Titles("Remarks").Text = value
             Case "X mini", "X max", "Y mini", "Y max"
-                ' A value that is not a number is not taken, and the old one stays.
+                ' A value that is not a number is not taken: the old one stays and the dialog stays open.
                 If Not main.Validation.IsNumeric(value) Then Return
                 Dim isX As Boolean = Me.Text.StartsWith("X")
                 Dim isMini As Boolean = Me.Text.EndsWith("mini")

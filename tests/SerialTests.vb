@@ -4,6 +4,24 @@ Public Class SerialTests
         Return f.DataSet1.Tables("Table1").Rows.Count - 1
     End Function
 
+    Private Shared Sub ChooseMissingPort(ByVal f As main)
+        f.COM1ToolStripComboBox1.Items.Clear()
+        f.COM1ToolStripComboBox1.Items.Add("COM9")
+        f.COM1ToolStripComboBox1.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>Runs the Baud Rate Scan from its menu item and returns what its window says when it ends.</summary>
+    Private Shared Function Scan(ByVal f As main) As String
+        Dim said As String = Nothing
+        Ui.WhenShown(Of FormProgressBar)(Sub(p)
+                                             said = p.Label2.Text
+                                             p.Button1.PerformClick()
+                                         End Sub, Function(p) p.Button1.Text = "OK")
+        Assert.True(Ui.PumpUntil(Function() f.BaudRateScanToolStripMenuItem.Enabled))
+        f.BaudRateScanToolStripMenuItem.PerformClick()
+        Return said
+    End Function
+
     <Fact>
     Public Sub PortListListsThePortsAndKeepsTheBareName()
         Ui.Run(Sub(f)
@@ -73,9 +91,7 @@ Public Class SerialTests
     Public Sub StartOnAMissingPortSaysSoAndStaysStopped()
         Ui.Balance("2400,Even,7")
         Ui.Run(Sub(f)
-                   f.COM1ToolStripComboBox1.Items.Clear()
-                   f.COM1ToolStripComboBox1.Items.Add("COM9")
-                   f.COM1ToolStripComboBox1.SelectedIndex = 0
+                   ChooseMissingPort(f)
                    Dim said As String = Nothing
                    Ui.WhenShown(Of Form)(Sub(box)
                                              said = Ui.MessageText(box)
@@ -142,13 +158,7 @@ Public Class SerialTests
     Public Sub BaudRateScanFindsTheBalanceSettingsChecksAndSavesThem()
         Ui.Balance("38400,Odd,7", "ST,+00012.34  g")
         Ui.Run(Sub(f)
-                   Dim said As String = Nothing
-                   Ui.WhenShown(Of FormProgressBar)(Sub(p)
-                                                        said = p.Label2.Text
-                                                        p.Button1.PerformClick()
-                                                    End Sub, Function(p) p.Button1.Text = "OK")
-                   Assert.True(Ui.PumpUntil(Function() f.BaudRateScanToolStripMenuItem.Enabled))
-                   f.BaudRateScanToolStripMenuItem.PerformClick()
+                   Dim said As String = Scan(f)
                    Assert.StartsWith("Settings detected.", said)
                    Assert.True(f.BaudRateToolStripMenuItem38400.Checked)
                    Assert.False(f.BaudRateToolStripMenuItem2400.Checked)
@@ -164,16 +174,8 @@ Public Class SerialTests
     Public Sub BaudRateScanOnAMissingPortSaysItCouldNotOpen()
         Ui.Balance("2400,Even,7")
         Ui.Run(Sub(f)
-                   f.COM1ToolStripComboBox1.Items.Clear()
-                   f.COM1ToolStripComboBox1.Items.Add("COM9")
-                   f.COM1ToolStripComboBox1.SelectedIndex = 0
-                   Dim said As String = Nothing
-                   Ui.WhenShown(Of FormProgressBar)(Sub(p)
-                                                        said = p.Label2.Text
-                                                        p.Button1.PerformClick()
-                                                    End Sub, Function(p) p.Button1.Text = "OK")
-                   Assert.True(Ui.PumpUntil(Function() f.BaudRateScanToolStripMenuItem.Enabled))
-                   f.BaudRateScanToolStripMenuItem.PerformClick()
+                   ChooseMissingPort(f)
+                   Dim said As String = Scan(f)
                    Assert.StartsWith("Could not open COM port.", said)
                    Assert.True(f.Enabled)
                End Sub)
