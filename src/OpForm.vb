@@ -39,4 +39,10 @@ Public Class OpForm
         Me.DialogResult = DialogResult.OK
     End Sub
 
+    ' Each time the dialog opens, the text box has the focus with its text selected.
+    Private Sub OpForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        TextBox1.Select()
+        TextBox1.SelectAll()
+    End Sub
+
 End Class

@@ -120,23 +120,31 @@ Public Class Statistics
     ''' </summary>
     Private Sub pd_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
+        ' A docked grid keeps its place, so it is undocked while the page is drawn.
+        DataGridView1.Dock = DockStyle.None
         DataGridView1.Location = New System.Drawing.Point(0, 40)
         Label1.Visible = True
         Label2.Visible = True
         Label1.Text = main.Chart1.Titles("Date").Text
         Label2.Text = main.Chart1.Titles("Name").Text
 
-        Dim bmp As New Bitmap(Panel1.Width, Panel1.Height)    'パネルの大きさの画像ビットマップを作成
+        ' 40 pixels taller than the panel, so the grid moved down for the labels is drawn whole.
+        Dim bmp As New Bitmap(Panel1.Width, Panel1.Height + 40)    'パネルの大きさの画像ビットマップを作成
 
         Panel1.DrawToBitmap(bmp, New Rectangle(0, 0, Panel1.Width, Panel1.Height))    'パネルのイメージを作成したビットマップに描画
+        ' Mono's DrawToBitmap paints the panel alone, so each control on it is drawn where it stands.
+        For Each c As Control In Panel1.Controls
+            c.DrawToBitmap(bmp, c.Bounds)
+        Next
 
-        ' Drawn at the panel's own size, offset 20,10 from the page origin.
-        e.Graphics.DrawImage(bmp, 20, 10, Panel1.Width, Panel1.Height)  '印刷（x,y)
+        ' Drawn at the bitmap's own size, offset 20,10 from the page origin.
+        e.Graphics.DrawImage(bmp, 20, 10, bmp.Width, bmp.Height)  '印刷（x,y)
 
         e.HasMorePages = False
         bmp.Dispose()
 
         DataGridView1.Location = New System.Drawing.Point(0, 0)
+        DataGridView1.Dock = DockStyle.Fill
         Label1.Visible = False
         Label2.Visible = False
         Label1.Text = ""
@@ -153,7 +161,7 @@ Public Class Statistics
 
         ' Layout is the file name, the time, then one line per row such as tab, "Total", tab,
         ' value.
-        s = FileName & vbCrLf & n & vbCrLf
+        s = main.Chart1.Titles("Name").Text & vbCrLf & n & vbCrLf
         With DataGridView1
             ' Rows 0 to 8 cover the unit header and the eight statistics.
             For ii As Byte = 0 To 8

@@ -396,11 +396,10 @@ Partial Public Class main
 
         Dim tmp As Integer = colCount - 1
         Try
-            ' Rows 0 and 1 are not scanned. cnt becomes the largest index of a first null field in
-            ' the later rows. An index past the table end throws, and the empty Catch keeps the
-            ' cnt reached so far. With fewer than three rows, cnt stays 0 and every row is written
-            ' as an empty line.
-            For i As Integer = 2 To dt.Rows.Count
+            ' Row 0, the header row, is not scanned. cnt becomes the largest index of a first null
+            ' field in the readings from row 1 on. An index past the table end throws, and the
+            ' empty Catch keeps the cnt reached so far.
+            For i As Integer = 1 To dt.Rows.Count
                 For j As Integer = 0 To dt.Columns.Count
                     If IsDBNull(dt.Rows(i)(j)) Then
                         colCount = j

@@ -218,8 +218,12 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
             chart = owner
         End Sub
 
+        ' Drawn into a bitmap first, as SaveImage does: Mono's printer places text further out than lines.
         Public Sub PrintPaint(ByVal graphics As Graphics, ByVal position As Rectangle)
-            chart.Render(graphics, position)
+            Using bmp As New Bitmap(Math.Max(position.Width, 1), Math.Max(position.Height, 1)), g As Graphics = Graphics.FromImage(bmp)
+                chart.Render(g, New Rectangle(0, 0, bmp.Width, bmp.Height))
+                graphics.DrawImage(bmp, position)
+            End Using
         End Sub
     End Class
 

@@ -29,12 +29,23 @@ Public Class EditTests
     <Fact>
     Public Sub RemarksAreEditedOnOkAndKeptOnCancel()
         Ui.Run(Sub(f)
-                   Ui.AnswerEdit("Batch 7")
+                   ' OK is clicked with the mouse, which gives it the focus.
+                   Ui.WhenShown(Of OpForm)(Sub(d)
+                                               d.TextBox1.Text = "Batch 7"
+                                               d.Button1.Focus()
+                                               d.Button1.PerformClick()
+                                           End Sub)
                    Ui.Raise(f.RemarksLabel, "OnDoubleClick", EventArgs.Empty)
                    Assert.Equal("Batch 7", f.RemarksLabel.Text)
                    Assert.Equal("Batch 7", f.Chart1.Titles("Remarks").Text)
-                   Ui.AnswerEdit("Other", ok:=False)
+                   Dim readyToType As Boolean
+                   Ui.WhenShown(Of OpForm)(Sub(d)
+                                               readyToType = d.ActiveControl Is d.TextBox1 AndAlso d.TextBox1.SelectedText = "Batch 7"
+                                               d.TextBox1.Text = "Other"
+                                               d.Button2.PerformClick()
+                                           End Sub)
                    Ui.Raise(f.RemarksLabel, "OnDoubleClick", EventArgs.Empty)
+                   Assert.True(readyToType, "the second time, the text box has the focus with its text selected")
                    Assert.Equal("Batch 7", f.RemarksLabel.Text)
                End Sub)
     End Sub

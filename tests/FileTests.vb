@@ -67,9 +67,9 @@ Public Class FileTests
     End Sub
 
     <Fact>
-    Public Sub DataSaveWritesTableAxisDateAndMemoInCommaOrSemicolonFormThatOpensAgain()
+    Public Sub DataSaveWritesASingleReadingWithAxisDateAndMemoInCommaOrSemicolonFormThatOpensAgain()
         Ui.Run(Sub(f)
-                   Ui.Drop(f, Ui.CsvFile(",", ".csv", "1.0", "2.5"))
+                   Ui.Drop(f, Ui.CsvFile(",", ".csv", "2.5"))
                    For Each form In {(f.ToolStripMenuItem5, ","), (f.ToolStripMenuItem6, ";")}
                        form.Item1.PerformClick()
                        Dim saved As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".csv")
@@ -78,14 +78,14 @@ Public Class FileTests
                        Dim lines = IO.File.ReadAllLines(saved)
                        Dim s As String = form.Item2
                        Assert.Equal(String.Join(s, {"No.", "Date", "Time", "Header", "Data", "Unit"}), lines(0))
-                       Assert.Equal(String.Join(s, {"2", "2026-12-15", "12:00:02", "ST", "2.5", "g"}), lines(2))
-                       Assert.StartsWith(String.Join(s, {"Axis", "4", "0", "180", "-5", "50"}), lines(3))
-                       Assert.StartsWith("Date" & s, lines(4))
-                       Assert.Equal("Memo" & s & "Batch 7", lines(5))
+                       Assert.Equal(String.Join(s, {"1", "2026-12-15", "12:00:00", "ST", "2.5", "g"}), lines(1))
+                       Assert.StartsWith(String.Join(s, {"Axis", "4", "0", "180", "-5", "50"}), lines(2))
+                       Assert.StartsWith("Date" & s, lines(3))
+                       Assert.Equal("Memo" & s & "Batch 7", lines(4))
                        Assert.Equal(IO.Path.GetFileName(saved), f.Chart1.Titles("Name").Text)
                        f.NewStripMenuItem.PerformClick()
                        Ui.Drop(f, saved)
-                       Assert.Equal({"1.0", "2.5"}, Column(f, 4))
+                       Assert.Equal({"2.5"}, Column(f, 4))
                    Next
                End Sub)
     End Sub

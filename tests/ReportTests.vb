@@ -33,19 +33,39 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub StatisticsOfTheYColumnAreShownAndCopiedToTheClipboard()
+    Public Sub StatisticsOfTheYColumnAreShownPrintedAndCopiedToTheClipboard()
         Ui.Run(Sub(f)
-                   Ui.Drop(f, Ui.CsvFile(",", ".csv", "1.0", "2.0", "3.0"))
+                   Dim path As String = Ui.CsvFile(",", ".csv", "1.0", "2.0", "3.0")
+                   Ui.Drop(f, path)
                    Dim shown As String() = Nothing
                    Dim copied As String = Nothing
+                   Dim labelInk, lastRowInk As Integer
                    Ui.WhenShown(Of Statistics)(Sub(w)
                                                    shown = Enumerable.Range(1, 8).Select(Function(r) CStr(w.DataGridView1.Rows(r).Cells(1).Value)).ToArray()
+                                                   ' The page is drawn as the print document asks for it, onto a white page of its own.
+                                                   Using page As New Bitmap(850, 1100), g As Graphics = Graphics.FromImage(page)
+                                                       g.Clear(Color.White)
+                                                       Dim args As New PrintPageEventArgs(g, New Rectangle(100, 100, 650, 900), New Rectangle(0, 0, 850, 1100), Nothing)
+                                                       w.GetType().GetMethod("pd_PrintPage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w, {Nothing, args})
+                                                       ' The labels stand in the 40 pixels above the grid; the grid's ninth row, CV(%), ends 9 rows of 21 below.
+                                                       For x As Integer = 20 To 20 + w.Panel1.Width - 1
+                                                           For y As Integer = 10 To 10 + 40 + 9 * 21
+                                                               If page.GetPixel(x, y).GetBrightness() < 0.3 Then
+                                                                   If y < 10 + 40 Then labelInk += 1
+                                                                   If y > 10 + 40 + 8 * 21 + 2 Then lastRowInk += 1
+                                                               End If
+                                                           Next
+                                                       Next
+                                                   End Using
                                                    w.CopyToolStripMenuItem.PerformClick()
                                                    copied = Clipboard.GetText()
                                                    w.Close()
                                                End Sub)
                    f.StatisticsToolStripMenuItem.PerformClick()
                    Assert.Equal({"3", "6.0", "3.0", "1.0", "2.0", "2.0", "1.00", "50.00"}, shown)
+                   Assert.True(labelInk > 20, "the date and name labels are on the printed page")
+                   Assert.True(lastRowInk > 50, "the statistics table is on the printed page, down to its last row")
+                   Assert.StartsWith(IO.Path.GetFileName(path) & vbCrLf, copied)
                    Assert.Contains(vbTab & "Total" & vbTab & "6.0" & vbCrLf, copied)
                    Assert.Contains(vbTab & "CV(%)" & vbTab & "50.00" & vbCrLf, copied)
                End Sub)
