@@ -220,8 +220,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
 
         ' Drawn into a bitmap first, as SaveImage does: Mono's printer places text further out than lines.
         Public Sub PrintPaint(ByVal graphics As Graphics, ByVal position As Rectangle)
-            Using bmp As New Bitmap(Math.Max(position.Width, 1), Math.Max(position.Height, 1)), g As Graphics = Graphics.FromImage(bmp)
-                chart.Render(g, New Rectangle(0, 0, bmp.Width, bmp.Height))
+            Using bmp As Bitmap = chart.RenderBitmap(position.Width, position.Height)
                 graphics.DrawImage(bmp, position)
             End Using
         End Sub
@@ -287,9 +286,17 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
             Next
         End Sub
 
-        Public Sub SaveImage(ByVal imageFileName As String, ByVal format As ChartImageFormat)
-            Using bmp As New Bitmap(Math.Max(Width, 1), Math.Max(Height, 1)), g As Graphics = Graphics.FromImage(bmp)
+        ''' <summary>The chart drawn into a new bitmap of the given size.</summary>
+        Friend Function RenderBitmap(ByVal bitmapWidth As Integer, ByVal bitmapHeight As Integer) As Bitmap
+            Dim bmp As New Bitmap(Math.Max(bitmapWidth, 1), Math.Max(bitmapHeight, 1))
+            Using g As Graphics = Graphics.FromImage(bmp)
                 Render(g, New Rectangle(0, 0, bmp.Width, bmp.Height))
+            End Using
+            Return bmp
+        End Function
+
+        Public Sub SaveImage(ByVal imageFileName As String, ByVal format As ChartImageFormat)
+            Using bmp As Bitmap = RenderBitmap(Width, Height)
                 bmp.Save(imageFileName, If(format = ChartImageFormat.Bmp, ImageFormat.Bmp, ImageFormat.Jpeg))
             End Using
         End Sub
