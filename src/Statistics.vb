@@ -73,17 +73,18 @@ Public Class Statistics
 
         End With
 
-        ' Table1 columns 4, 5 and 6 match the three unit items; if the lookup throws, the header
-        ' shows the unit text alone.
+        ' Table1 columns 4, 5 and 6 match the three unit items, read from the first reading (row
+        ' 1) as the chart's Data title is; with no reading the lookup throws, and the header shows
+        ' the unit text alone.
         Try
             If main.ToolStripMenuItem11.Checked = True Then
-                DataGridView1.Rows(0).Cells(1).Value = main.ToolStripMenuItem11.Text & "(" & main.DataSet1.Tables("Table1").Rows(i1)(4) & ")"
+                DataGridView1.Rows(0).Cells(1).Value = main.ToolStripMenuItem11.Text & "(" & main.DataSet1.Tables("Table1").Rows(1)(4) & ")"
 
             ElseIf main.ToolStripMenuItem12.Checked = True Then
-                DataGridView1.Rows(0).Cells(1).Value = main.ToolStripMenuItem12.Text & "(" & main.DataSet1.Tables("Table1").Rows(i1)(5) & ")"
+                DataGridView1.Rows(0).Cells(1).Value = main.ToolStripMenuItem12.Text & "(" & main.DataSet1.Tables("Table1").Rows(1)(5) & ")"
 
             ElseIf main.ToolStripMenuItem13.Checked = True Then
-                DataGridView1.Rows(0).Cells(1).Value = main.ToolStripMenuItem13.Text & "(" & main.DataSet1.Tables("Table1").Rows(i1)(6) & ")"
+                DataGridView1.Rows(0).Cells(1).Value = main.ToolStripMenuItem13.Text & "(" & main.DataSet1.Tables("Table1").Rows(1)(6) & ")"
             End If
 
 

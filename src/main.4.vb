@@ -38,6 +38,7 @@ Partial Public Class main
                             FileOpen()
                         Else
                             MessageBox.Show("File can not open.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            Exit Sub
                         End If
                     Else
                         Exit Sub
@@ -302,6 +303,7 @@ Partial Public Class main
         Catch ex As Exception
             line1 = tp.ReadFields
         End Try
+        tp.Close()
 
         DataGridView1.DataSource = dt
 
@@ -397,11 +399,12 @@ Partial Public Class main
         Dim tmp As Integer = colCount - 1
         Try
             ' Row 0, the header row, is not scanned. cnt becomes the largest index of a first null
-            ' field in the readings from row 1 on. An index past the table end throws, and the
-            ' empty Catch keeps the cnt reached so far.
+            ' field in the readings from row 1 on; a reading with every column filled counts as
+            ' the column count. A row index past the table end throws, and the empty Catch keeps
+            ' the cnt reached so far.
             For i As Integer = 1 To dt.Rows.Count
                 For j As Integer = 0 To dt.Columns.Count
-                    If IsDBNull(dt.Rows(i)(j)) Then
+                    If j = dt.Columns.Count OrElse IsDBNull(dt.Rows(i)(j)) Then
                         colCount = j
                         If (colCount > cnt) Then
                             cnt = colCount
@@ -527,7 +530,7 @@ Partial Public Class main
         TotalX2 = 0
 
         Decimal_Point = 0
-        Decimal_Set = "0"
+        Decimal_Set = "0."
 
         ' Row 0 is the header, so data rows run from 1 to colums.
         colums = DataSet1.Tables("Table1").Rows.Count - 1
@@ -575,7 +578,7 @@ Partial Public Class main
                         Decimal_Point = X1
                     End If
                 Catch ex As Exception
-                    Decimal_Point = 0
+                    ' A whole number has no digits after the point and keeps the count.
                 End Try
 
 
@@ -609,9 +612,11 @@ Partial Public Class main
 
             Next j
 
-            ' Formats exist only for 0 to 8 decimals; a larger count keeps "0".
+            ' Formats exist only for 0 to 8 decimals; a larger count keeps "0.". The point
+            ' alone prints nothing, and the "0" added for the standard deviation gives it one
+            ' decimal more than the data.
             If Decimal_Point = 0 Then
-                Decimal_Set = "0"
+                Decimal_Set = "0."
             ElseIf Decimal_Point = 1 Then
                 Decimal_Set = "0.0"
             ElseIf Decimal_Point = 2 Then

@@ -15,8 +15,8 @@ Partial Public Class main
         If FirstClear = 1 Then
             Dim Answer As System.Windows.Forms.DialogResult
             Answer = MessageBox.Show("   Will you save this data?", "RsWeight", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation)
-            ' The file name box pre-fills the dialog. CSV export writes to the name in that box,
-            ' and the box and title take the chosen name only after the export.
+            ' The file name box pre-fills the dialog. CSV export writes to the path chosen in the
+            ' dialog, and the box and title take the chosen name only after the export.
             SaveFileDialog1.FileName = ToolStripTextBox5.Text
             If Answer = Windows.Forms.DialogResult.Yes Then
                 If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then

@@ -24,8 +24,8 @@ Partial Public Class main
                     Ret = MessageBox.Show("   Delete Data ?", "delete", MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
                     If Ret = DialogResult.OK Then
                         With DataGridView1
-                            ' With no rows selected, StartR and EndR stay 0 and both loops below
-                            ' run zero times.
+                            ' With no rows selected, StartR and EndR stay 0 and the loop below
+                            ' runs zero times.
                             Dim RowCount As Integer = .SelectedRows.Count
                             If RowCount = 0 Then
                             Else
@@ -34,19 +34,12 @@ Partial Public Class main
                                 StartR = .SelectedRows(0).Index
                                 EndR = .SelectedRows(RowCount - 1).Index
                             End If
-                            ' Removing at the lower end index RowCount times deletes a contiguous
-                            ' block, because each removal shifts the next row up into that index.
-                            ' For example, rows 4 to 6 selected means RemoveAt(4) three times.
-                            ' This only matches the selection when the selected rows are adjacent.
-                            If StartR >= EndR Then
-                                For Idx = 1 To RowCount
-                                    DataSet1.Tables("Table1").Rows.RemoveAt(EndR)
-                                Next
-                            ElseIf StartR < EndR Then
-                                For Idx = 1 To RowCount
-                                    DataSet1.Tables("Table1").Rows.RemoveAt(StartR)
-                                Next
-                            End If
+                            ' The selected rows are removed from the highest index down, so each
+                            ' removal leaves the indexes of the rows still to go unchanged, also
+                            ' when the selected rows are not adjacent.
+                            For Each RowIndex As Integer In .SelectedRows.Cast(Of DataGridViewRow).Select(Function(r) r.Index).OrderByDescending(Function(i) i).ToArray()
+                                DataSet1.Tables("Table1").Rows.RemoveAt(RowIndex)
+                            Next
                         End With
                     Else
                         Exit Try

@@ -93,13 +93,14 @@ Public Class EditTests
                    Dim grid = f.DataGridView1
                    grid.SelectionMode = DataGridViewSelectionMode.FullRowSelect
                    grid.CurrentCell = grid.Item(0, 1)
+                   ' Rows that are not adjacent, as ctrl-click selects them.
                    grid.Rows(1).Selected = True
-                   grid.Rows(2).Selected = True
+                   grid.Rows(3).Selected = True
                    Ui.AnswerMessage("OK")
                    Ui.Raise(grid, "OnKeyUp", New KeyEventArgs(Keys.Delete))
                    Assert.Equal(2, f.DataSet1.Tables("Table1").Rows.Count)
-                   Assert.Equal("3.0", f.DataSet1.Tables("Table1").Rows(1)(4))
-                   Assert.Equal({3.0}, f.Chart1.Series("Table1").Points.Select(Function(p) p.YValues(0)))
+                   Assert.Equal("2.0", f.DataSet1.Tables("Table1").Rows(1)(4))
+                   Assert.Equal({2.0}, f.Chart1.Series("Table1").Points.Select(Function(p) p.YValues(0)))
                End Sub)
     End Sub
 

@@ -87,6 +87,17 @@ Public Class FileTests
                        Ui.Drop(f, saved)
                        Assert.Equal({"2.5"}, Column(f, 4))
                    Next
+                   ' A reading that fills every column is written whole.
+                   Dim full As String = Ui.CsvFile(",", ".csv", "2.5")
+                   Dim fullLines = IO.File.ReadAllLines(full)
+                   fullLines(0) &= ",Data2,Data3,Data4,Data5,Data6,Data7,Data8"
+                   fullLines(1) &= ",a,b,c,d,e,f,h"
+                   IO.File.WriteAllLines(full, fullLines)
+                   Ui.Drop(f, full)
+                   Dim fullSaved As String = IO.Path.ChangeExtension(IO.Path.GetTempFileName(), ".csv")
+                   Ui.AnswerFileDialog(f.SaveFileDialog1, fullSaved)
+                   f.DataSaveToolStripMenuItem.PerformClick()
+                   Assert.Equal(fullLines(1).Replace(",", ";"), IO.File.ReadAllLines(fullSaved)(1))
                End Sub)
     End Sub
 

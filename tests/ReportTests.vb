@@ -35,7 +35,7 @@ Public Class ReportTests
     <Fact>
     Public Sub StatisticsOfTheYColumnAreShownPrintedAndCopiedToTheClipboard()
         Ui.Run(Sub(f)
-                   Dim path As String = Ui.CsvFile(",", ".csv", "1.0", "2.0", "3.0")
+                   Dim path As String = Ui.CsvFile(",", ".csv", "1.0", "3.0", "2")
                    Ui.Drop(f, path)
                    Dim shown As String() = Nothing
                    Dim copied As String = Nothing
@@ -68,6 +68,15 @@ Public Class ReportTests
                    Assert.StartsWith(IO.Path.GetFileName(path) & vbCrLf, copied)
                    Assert.Contains(vbTab & "Total" & vbTab & "6.0" & vbCrLf, copied)
                    Assert.Contains(vbTab & "CV(%)" & vbTab & "50.00" & vbCrLf, copied)
+                   Assert.Contains(vbTab & vbTab & "Data(g)" & vbCrLf, copied)
+                   ' With whole numbers alone the standard deviation still has one decimal.
+                   Ui.Drop(f, Ui.CsvFile(",", ".csv", "1", "2", "3"))
+                   Ui.WhenShown(Of Statistics)(Sub(w)
+                                                   shown = Enumerable.Range(1, 8).Select(Function(r) CStr(w.DataGridView1.Rows(r).Cells(1).Value)).ToArray()
+                                                   w.Close()
+                                               End Sub)
+                   f.StatisticsToolStripMenuItem.PerformClick()
+                   Assert.Equal({"3", "6", "3", "1", "2", "2", "1.0", "50.00"}, shown)
                End Sub)
     End Sub
 
