@@ -13,9 +13,6 @@ Partial Public Class main
     ''' </summary>
     Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyUp
         Dim Ret As DialogResult
-        Dim Idx As Int16
-        Dim StartR As Int32
-        Dim EndR As Int32
         Try
             With DataGridView1
                 ' Nothing is deleted unless the current row is itself selected.
@@ -24,16 +21,6 @@ Partial Public Class main
                     Ret = MessageBox.Show("   Delete Data ?", "delete", MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
                     If Ret = DialogResult.OK Then
                         With DataGridView1
-                            ' With no rows selected, StartR and EndR stay 0 and the loop below
-                            ' runs zero times.
-                            Dim RowCount As Integer = .SelectedRows.Count
-                            If RowCount = 0 Then
-                            Else
-                                ' SelectedRows(0) and the last entry are simply the two ends of
-                                ' the selection, and either may hold the lower index.
-                                StartR = .SelectedRows(0).Index
-                                EndR = .SelectedRows(RowCount - 1).Index
-                            End If
                             ' The selected rows are removed from the highest index down, so each
                             ' removal leaves the indexes of the rows still to go unchanged, also
                             ' when the selected rows are not adjacent.
