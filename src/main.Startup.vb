@@ -12,7 +12,6 @@ Partial Public Class main
     Dim Timemax As Double = 180.0       '               180sec = 3mi
 
 
-    Private Property DBNull As Object
     Dim DeviceID As New List(Of String)
     Dim PageSetting As New PageSettings
     'DataGridView
@@ -20,7 +19,6 @@ Partial Public Class main
     Dim FlagRsScan As Boolean = False '0633
     Dim ListRsScan As New List(Of DataSet)()
 
-#Enable Warning BC42105, BC42106, BC42107
 
     Public Sub New()
         InitializeComponent()

@@ -6,7 +6,6 @@ Imports System.Runtime.InteropServices
 Imports System.Data
 Imports System.Data.OleDb
 Imports System.Windows.Forms.DataVisualization.Charting
-Imports chart2d
 
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
