@@ -6,7 +6,7 @@ Imports System.Drawing
 Public Class Statistics
     Dim Strprint As String
 
-    Private Sub Form2_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub Statistics_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         Dim fsu As Integer
         ' fsu counts the digits after the decimal point, so 12.345 gives 3; it stays 0 when the

@@ -8,7 +8,7 @@ Partial Public Class main
     '---------------------------------------------------------------------------
 
     '終了メッセージ用
-    Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub main_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ' Communication is stopped first so no data arrives while the save dialogs are open.
         StopCom()
         ' When FirstClear is 1, the data has not been saved and the user is asked before closing.

@@ -8,10 +8,10 @@ Partial Public Class main
     'Windows フォーム デザイナーで必要です。
 
     ''' <summary>
-    ''' Wired to KeyUp, not KeyDown, so Delete is acted on once the key is released. With no current
-    ''' row, CurrentRow is Nothing and the exception is caught below.
+    ''' Delete is acted on once the key is released. With no current row, CurrentRow is Nothing and
+    ''' the exception is caught below.
     ''' </summary>
-    Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyUp
+    Private Sub DataGridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyUp
         Dim Ret As DialogResult
         Try
             With DataGridView1

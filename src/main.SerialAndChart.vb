@@ -580,7 +580,7 @@ Partial Public Class main
 
     End Sub
 
-    Private Sub Label9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemarksLabel.DoubleClick
+    Private Sub RemarksLabel_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemarksLabel.DoubleClick
         OpForm.Text = "Remarks"
         OpForm.TextBox1.Text = RemarksLabel.Text
         OpForm.ShowDialog(Me)

@@ -25,7 +25,7 @@ Partial Public Class main
     End Sub
 
     'Set Function
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
       ' Picturebox1 must already hold an image at load. It is copied into a new Bitmap so
       ' transparency can be applied to that copy.
       Dim Img As New Bitmap(Me.Picturebox1.Image)
@@ -74,7 +74,7 @@ Partial Public Class main
 
 
     End Sub
-    Private Sub Form1_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Resize
+    Private Sub main_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Resize
         If Me.WindowState = FormWindowState.Minimized Then
             'Show Program name & COM number on Taskbar
             Me.Text = My.Application.Info.ProductName & " " & COM1ToolStripComboBox1.Text
@@ -84,7 +84,7 @@ Partial Public Class main
                                                      My.Application.Info.Version.Minor & My.Application.Info.Version.Build & My.Application.Info.Description
         End If
     End Sub
-    Public Sub MyForm_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+    Public Sub main_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         ' Clears the cell selection that the grid sets when first shown.
         Me.DataGridView1.CurrentCell = Nothing
     End Sub
@@ -258,7 +258,7 @@ Partial Public Class main
         End Select
     End Sub
 
-    Private Sub ComPortCToolStripMenuItem_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles COM1ToolStripComboBox1.DropDown
+    Private Sub COM1ToolStripComboBox1_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles COM1ToolStripComboBox1.DropDown
         Dim objItem As Object
         Dim objCollection As Object
         Dim objWMIService As Object
@@ -297,7 +297,7 @@ Partial Public Class main
         COM1ToolStripComboBox1.DropDownWidth = (length + 4) * 10
     End Sub
 
-    Private Sub ComPortCToolStripMenuItem_DropDownClosed(ByVal sender As Object, ByVal e As EventArgs) Handles COM1ToolStripComboBox1.DropDownClosed
+    Private Sub COM1ToolStripComboBox1_DropDownClosed(ByVal sender As Object, ByVal e As EventArgs) Handles COM1ToolStripComboBox1.DropDownClosed
         If COM1ToolStripComboBox1.Items.Count = 0 Then
             Exit Sub
         End If
