@@ -532,18 +532,18 @@ Partial Public Class main
         Decimal_Point = 0
         Decimal_Set = "0."
 
-        ' Row 0 is the header, so data rows run from 1 to colums.
-        colums = DataSet1.Tables("Table1").Rows.Count - 1
+        ' Row 0 is the header, so data rows run from 1 to LastRow.
+        LastRow = DataSet1.Tables("Table1").Rows.Count - 1
 
         Try
             If ToolStripMenuItem11.Checked = True Then
                 ' Min and max start from the last row, which the loop also visits, so the start
                 ' value is always one of the data values.
-                STR = DataSet1.Tables("Table1").Rows(colums).Item(3)
+                STR = DataSet1.Tables("Table1").Rows(LastRow).Item(3)
             ElseIf ToolStripMenuItem12.Checked = True Then
-                STR = DataSet1.Tables("Table1").Rows(colums).Item(4)
+                STR = DataSet1.Tables("Table1").Rows(LastRow).Item(4)
             ElseIf ToolStripMenuItem13.Checked = True Then
-                STR = DataSet1.Tables("Table1").Rows(colums).Item(5)
+                STR = DataSet1.Tables("Table1").Rows(LastRow).Item(5)
             End If
 
         Catch ex As Exception
@@ -558,7 +558,7 @@ Partial Public Class main
             MaxWeightData = Val(STR)
             MiniWeightData = Val(STR)
 
-            For j As Integer = 1 To colums
+            For j As Integer = 1 To LastRow
                 If ToolStripMenuItem11.Checked = True Then
                     STR = DataSet1.Tables("Table1").Rows(j).Item(3)
                 ElseIf ToolStripMenuItem12.Checked = True Then

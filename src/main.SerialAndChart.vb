@@ -328,8 +328,8 @@ Partial Public Class main
             If DataSet1.Tables("Table1").Rows.Count < 2 Then Exit Sub
             Dim combinedtime1 As DateTime = DateTime.Parse(DataSet1.Tables("Table1").Rows(1)(1) & " " & DataSet1.Tables("Table1").Rows(1)(2))   'dt1＋dt2
 
-            colums = DataSet1.Tables("Table1").Rows.Count - 1
-            For i = 1 To colums
+            LastRow = DataSet1.Tables("Table1").Rows.Count - 1
+            For i = 1 To LastRow
                 Try
                     If XAxis = 0 Then
                         Dim combinedtime2 As DateTime = DateTime.Parse(DataSet1.Tables("Table1").Rows(i)(1) & " " & DataSet1.Tables("Table1").Rows(i)(2))   'dt1＋dt2
@@ -511,8 +511,8 @@ Partial Public Class main
                 .Series("Table1").MarkerStyle = DataVisualization.Charting.MarkerStyle.None
             End If
 
-            colums = DataSet1.Tables("Table1").Rows.Count - 1
-            For i = 1 To colums
+            LastRow = DataSet1.Tables("Table1").Rows.Count - 1
+            For i = 1 To LastRow
                 Try
                     ' Unlike Chart_Repaint_Axis, this uses column XAxis as the x value directly,
                     ' with no time conversion. The drop path replaces this series with

@@ -72,7 +72,7 @@ Partial Public Class main
     ''' Both are String, since the As clause covers the whole list.
     ''' </summary>
     Dim RepeatT, AutoT As String
-    Dim colums As Integer
+    Dim LastRow As Integer
     Dim startChart As Byte
     Dim stoptime As Double
     Dim FirstDelete As Boolean
