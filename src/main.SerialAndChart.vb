@@ -52,8 +52,7 @@ Partial Public Class main
                     ' ticks prints as 2.5 sec.
                     Console.Write((Now.Ticks - nowTime) / (10 ^ 7) & " sec" & vbCrLf)
                     fProgressBar.ProgressBar1.Value += 1
-                    ' PBM_SETSTATE with 2 turns the bar to the error state.
-                    SendMessage(New HandleRef(fProgressBar.ProgressBar1, fProgressBar.ProgressBar1.Handle), PBM_SETSTATE, 2, IntPtr.Zero)
+                    SendMessage(New HandleRef(fProgressBar.ProgressBar1, fProgressBar.ProgressBar1.Handle), PBM_SETSTATE, PBST_ERROR, IntPtr.Zero)
                     fProgressBar.Button1.Text = "OK"
                     fProgressBar.Label2.Text = "Could not open COM port." & vbCr & "Please check the COM port settings."
                     ' Keeps the UI alive until the user dismisses the form or FlagRsScan is
@@ -125,7 +124,7 @@ Partial Public Class main
         Next
         ' Reached only when every combination was tried and none produced a reply.
         Console.Write((Now.Ticks - nowTime) / (10 ^ 7) & " sec" & vbCrLf)
-        SendMessage(New HandleRef(fProgressBar.ProgressBar1, fProgressBar.ProgressBar1.Handle), PBM_SETSTATE, 2, IntPtr.Zero)
+        SendMessage(New HandleRef(fProgressBar.ProgressBar1, fProgressBar.ProgressBar1.Handle), PBM_SETSTATE, PBST_ERROR, IntPtr.Zero)
         fProgressBar.Button1.Text = "OK"
         fProgressBar.Label2.Text = "Could not detect settings." & vbCr & "Please check the COM port settings or the cable used."
         Do While fProgressBar.Visible = True
