@@ -11,8 +11,7 @@ Public Class Statistics
         Dim fsu As Integer
         ' fsu counts the digits after the decimal point, so 12.345 gives 3; it stays 0 when the
         ' text has no ".".
-        Dim a1 As Double = MaxWeightData '数値を文字列に変換する
-        Dim str As String = a1.ToString
+        Dim str As String = MaxWeightData.ToString '数値を文字列に変換する
         Dim s() As String = str.Split(".")
 
         If s.Length > 1 Then fsu = s(1).Length

@@ -162,7 +162,7 @@ Partial Public Class main
             Next
 
             Dim addRow As DataRow = dt.NewRow
-            Dim rowCount As Int32 = CType(i4, Int32)
+            Dim rowCount As Int32
             For rowCount = 0 To (i4)
                 addRow(rowCount) = line2(rowCount)
             Next
@@ -190,7 +190,7 @@ Partial Public Class main
                 line1 = tp.ReadFields
 
                 Dim addRow As DataRow = dt.NewRow
-                Dim rowCount As Int32 = CType(i4, Int32)
+                Dim rowCount As Int32
                 ' Every data row needs at least i4 + 1 fields. A shorter row throws here, and the
                 ' outer Catch ends the load with the rows read so far.
                 For rowCount = 0 To (i4)
@@ -382,8 +382,7 @@ Partial Public Class main
 #End Region
 
 #Region "ExportCsv"
-    Private Sub ExportCsv(ByVal pDt As DataTable, ByVal FileName As String)
-        Dim dt As DataTable = pDt
+    Private Sub ExportCsv(ByVal dt As DataTable, ByVal FileName As String)
         Dim fileEncoding As Encoding = Encoding.GetEncoding("Shift_JIS")
 
 
@@ -470,7 +469,6 @@ Partial Public Class main
 #Region "PrintP"
     Private Sub PrintPToolStripMenuItem_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles PrintPToolStripMenuItem.Click
         Dim pd As New PrintDocument
-        Dim ps As New PrinterSettings
         Dim pdv As New PrintPreviewDialog
 
         pdv.SetBounds(0, 0, 700, 900)
@@ -496,7 +494,6 @@ Partial Public Class main
     End Sub
 
     Private Sub pd_PrintPage(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
-        Dim ps As New PrinterSettings
 
         ' 印刷ページを描画
         Chart1.Series("Table1").MarkerSize = 2
@@ -572,8 +569,8 @@ Partial Public Class main
                 Try
                     ' Decimal_Point holds the most digits seen after the point, and every result
                     ' below is formatted with it.
-                    StrArr = STR.ToString.Split("."c)
-                    X1 = CType(Math.Max(Decimal_Point, CType(StrArr(1).Length, Single)), Integer)
+                    StrArr = STR.Split("."c)
+                    X1 = Math.Max(Decimal_Point, StrArr(1).Length)
                     If Decimal_Point < X1 Then
                         Decimal_Point = X1
                     End If

@@ -160,7 +160,6 @@ Partial Public Class main
     End Sub
 
     Private Sub ToolStripMenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem11.Click
-        Dim Parameter As String = ""
         YAxis = 3
         ToolStripMenuItem11.Checked = True
         ToolStripMenuItem12.Checked = False

@@ -149,7 +149,6 @@ Partial Public Class main
             ' The port settings are applied before Open because PortName cannot be changed while
             ' the port is open.
             OptionSet()
-            Dim errmsg As Short
             Try
                 SerialPort1.Open()
                 SerialPort1.DiscardInBuffer()
@@ -162,7 +161,7 @@ Partial Public Class main
             Catch
                 ' On failure, StopCom puts the buttons, menus, timers and icon back into the
                 ' stopped state.
-                errmsg = CShort(MsgBox("Can not Open !" + vbCr & "Please Check Setting of Com Port !", MsgBoxStyle.Critical))
+                MsgBox("Can not Open !" + vbCr & "Please Check Setting of Com Port !", MsgBoxStyle.Critical)
                 Button1.Text = "Start"
                 StopCom()
                 Exit Sub
@@ -539,7 +538,7 @@ Partial Public Class main
     End Sub
 
     Private Sub DataGridView_Start()
-        Dim r As DataRow = Me.DataSet1.Tables("Table1").NewRow()
+        Dim r As DataRow
 
         '' Clear
         Me.DataSet1.Tables("Table1").Clear()
@@ -641,7 +640,7 @@ Partial Public Class main
             Try
                 ' The unit comes from column 5 of the first data row; if it is missing, the bare
                 ' menu text is used.
-                Chart1.Titles("Data").Text = CStr(ToolStripMenuItem12.Text & "(" & DataSet1.Tables("Table1").Rows(1)(5) & ")")
+                Chart1.Titles("Data").Text = ToolStripMenuItem12.Text & "(" & DataSet1.Tables("Table1").Rows(1)(5) & ")"
             Catch ex As Exception
                 Chart1.Titles("Data").Text = ToolStripMenuItem12.Text
             End Try

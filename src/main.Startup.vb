@@ -334,8 +334,7 @@ Partial Public Class main
         If Button1.Text = "Start" Then
             ' With no port chosen, a message is shown and nothing is opened or started.
             If COM1ToolStripComboBox1.Text = "" Then
-                Dim Confirm As Int16
-                Confirm = MsgBox("Can not Open !" & Chr(13) & "Please Check Setting of Com Port !", MsgBoxStyle.Critical)
+                MsgBox("Can not Open !" & Chr(13) & "Please Check Setting of Com Port !", MsgBoxStyle.Critical)
             Else
                 'Set capability of change raw Gridview
                 Me.DataGridView1.ReadOnly = True
