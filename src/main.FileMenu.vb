@@ -131,40 +131,40 @@ Partial Public Class main
     Private Sub ReadCSV(ByVal dt As DataTable, ByVal hasHeader As Boolean, ByVal fileName As String, ByVal separator As String, ByVal quote As Boolean)
 
         Dim tp As New Microsoft.VisualBasic.FileIO.TextFieldParser(fileName, System.Text.Encoding.GetEncoding("shift_jis"))
-        Dim line1 As String()
-        Dim line2(20) As String
-        Dim line3 As Byte = 0
-        Dim i3 As Single
-        Dim i4 As Single
+        Dim fields As String()
+        Dim headerFields(20) As String
+        Dim blankRowSeen As Byte = 0
+        Dim headerLength As Single
+        Dim lastColumn As Single
 
 
         tp.TextFieldType = Microsoft.VisualBasic.FileIO.FieldType.Delimited
         tp.SetDelimiters(separator)
         tp.HasFieldsEnclosedInQuotes = quote
 
-        line1 = tp.ReadFields
+        fields = tp.ReadFields
 
         ' The first line is split on commas. If the fourth character of its first field is ';',
         ' the file uses semicolons, so the header is split by hand and the parser switches to ';'.
         ' This is only detected when the first header field is three characters long.
-        If Mid(line1(0), 4, 1) = ";" Then
+        If Mid(fields(0), 4, 1) = ";" Then
 
-            i3 = line1(0).Length
-            i4 = 0
+            headerLength = fields(0).Length
+            lastColumn = 0
 
-            Dim columnCount As Single
-            For columnCount = 1 To i3
-                If Mid(line1(0), columnCount, 1) <> ";" Then
-                    line2(i4) += Mid(line1(0), columnCount, 1)
+            Dim charIndex As Single
+            For charIndex = 1 To headerLength
+                If Mid(fields(0), charIndex, 1) <> ";" Then
+                    headerFields(lastColumn) += Mid(fields(0), charIndex, 1)
                 Else
-                    i4 += 1
+                    lastColumn += 1
                 End If
             Next
 
             Dim addRow As DataRow = dt.NewRow
-            Dim rowCount As Int32
-            For rowCount = 0 To (i4)
-                addRow(rowCount) = line2(rowCount)
+            Dim columnIndex As Int32
+            For columnIndex = 0 To (lastColumn)
+                addRow(columnIndex) = headerFields(columnIndex)
             Next
 
             dt.Rows.Add(addRow)
@@ -172,14 +172,14 @@ Partial Public Class main
             tp.SetDelimiters(";")
         Else
             Dim addRow As DataRow = dt.NewRow
-            Dim rowCount As Integer
-            For rowCount = 0 To line1.Length - 1
-                addRow(rowCount) = line1(rowCount)
+            Dim columnIndex As Integer
+            For columnIndex = 0 To fields.Length - 1
+                addRow(columnIndex) = fields(columnIndex)
             Next
             dt.Rows.Add(addRow)
 
             tp.SetDelimiters(",")
-            i4 = line1.Length - 1
+            lastColumn = fields.Length - 1
         End If
 
 
@@ -187,64 +187,64 @@ Partial Public Class main
 
         Try
             Do Until tp.EndOfData
-                line1 = tp.ReadFields
+                fields = tp.ReadFields
 
                 Dim addRow As DataRow = dt.NewRow
-                Dim rowCount As Int32
-                ' Every data row needs at least i4 + 1 fields. A shorter row throws here, and the
-                ' outer Catch ends the load with the rows read so far.
-                For rowCount = 0 To (i4)
-                    addRow(rowCount) = line1(rowCount)
+                Dim columnIndex As Int32
+                ' Every data row needs at least lastColumn + 1 fields. A shorter row throws here,
+                ' and the outer Catch ends the load with the rows read so far.
+                For columnIndex = 0 To (lastColumn)
+                    addRow(columnIndex) = fields(columnIndex)
                     'Column visible true
-                    If rowCount = 6 Then
+                    If columnIndex = 6 Then
                         DataGridView1.Columns(6).Visible = True
-                    ElseIf rowCount = 7 Then
+                    ElseIf columnIndex = 7 Then
                         DataGridView1.Columns(7).Visible = True
-                    ElseIf rowCount = 8 Then
+                    ElseIf columnIndex = 8 Then
                         DataGridView1.Columns(8).Visible = True
-                    ElseIf rowCount = 9 Then
+                    ElseIf columnIndex = 9 Then
                         DataGridView1.Columns(9).Visible = True
-                    ElseIf rowCount = 10 Then
+                    ElseIf columnIndex = 10 Then
                         DataGridView1.Columns(10).Visible = True
-                    ElseIf rowCount = 11 Then
+                    ElseIf columnIndex = 11 Then
                         DataGridView1.Columns(11).Visible = True
-                    ElseIf rowCount = 12 Then
+                    ElseIf columnIndex = 12 Then
                         DataGridView1.Columns(12).Visible = True
                     End If
 
-                    If line1(0) = "" Then
-                        line3 = 1
-                    ElseIf line1(0) = "Axis" Then
+                    If fields(0) = "" Then
+                        blankRowSeen = 1
+                    ElseIf fields(0) = "Axis" Then
                         ' After a row with an empty first field, the axis settings are read from
                         ' fields 1 to 10 of the line after "Axis". One line is then skipped, and
                         ' the remark is field 0 of the line after that.
-                        If line3 = 1 Then
-                            line1 = tp.ReadFields
+                        If blankRowSeen = 1 Then
+                            fields = tp.ReadFields
 
-                            XAxis = line1(1)
-                            YAxis = line1(2)
-                            xauto = line1(3)
-                            yauto = line1(4)
-                            Line = line1(5)
-                            Marker = line1(6)
-                            XminiButton.Text = line1(7)
-                            XmaxButton.Text = line1(8)
-                            YminiButton.Text = line1(9)
-                            YmaxButton.Text = line1(10)
+                            XAxis = fields(1)
+                            YAxis = fields(2)
+                            xauto = fields(3)
+                            yauto = fields(4)
+                            Line = fields(5)
+                            Marker = fields(6)
+                            XminiButton.Text = fields(7)
+                            XmaxButton.Text = fields(8)
+                            YminiButton.Text = fields(9)
+                            YmaxButton.Text = fields(10)
 
-                            line1 = tp.ReadFields
-                            line1 = tp.ReadFields
-                            Chart1.Titles("Remarks").Text = line1(0)
+                            fields = tp.ReadFields
+                            fields = tp.ReadFields
+                            Chart1.Titles("Remarks").Text = fields(0)
 
                         Else
                             ' These indexes follow the Axis line written by ExportCsv: 1 YAxis,
                             ' 2-3 time range, 4-5 Y range, 6-7 X range, 8 XAxis, 9 Line, 10
                             ' Marker. The strings are converted to Byte, so a non-numeric value or
                             ' one outside 0-255 ends the load through the outer Catch.
-                            XAxis = line1(8)
-                            YAxis = line1(1)
-                            Line = line1(9)
-                            Marker = line1(10)
+                            XAxis = fields(8)
+                            YAxis = fields(1)
+                            Line = fields(9)
+                            Marker = fields(10)
 
                             ' When XAxis is 3, the X limits come from the saved X range; otherwise
                             ' they come from the time range. A pair is applied only when its
@@ -252,9 +252,9 @@ Partial Public Class main
                             ' current text.
                             If XAxis = 3 Then
                                 Try
-                                    If Val(line1(6)) < Val(line1(7)) Then
-                                        XminiButton.Text = line1(6)
-                                        XmaxButton.Text = line1(7)
+                                    If Val(fields(6)) < Val(fields(7)) Then
+                                        XminiButton.Text = fields(6)
+                                        XmaxButton.Text = fields(7)
                                     End If
                                 Catch ex As Exception
 
@@ -263,9 +263,9 @@ Partial Public Class main
                             Else
 
                                 Try
-                                    If Val(line1(2)) < Val(line1(3)) Then
-                                        XminiButton.Text = line1(2)
-                                        XmaxButton.Text = line1(3)
+                                    If Val(fields(2)) < Val(fields(3)) Then
+                                        XminiButton.Text = fields(2)
+                                        XmaxButton.Text = fields(3)
                                     End If
                                 Catch ex As Exception
 
@@ -273,9 +273,9 @@ Partial Public Class main
                             End If
 
                             Try
-                                If Val(line1(4)) < Val(line1(5)) Then
-                                    YminiButton.Text = line1(4)
-                                    YmaxButton.Text = line1(5)
+                                If Val(fields(4)) < Val(fields(5)) Then
+                                    YminiButton.Text = fields(4)
+                                    YmaxButton.Text = fields(5)
                                 End If
                             Catch ex As Exception
 
@@ -284,11 +284,11 @@ Partial Public Class main
                             ' Date and Memo follow the Axis line in this order, with the value in
                             ' field 1. A remark that contains the separator comes back only up to
                             ' it.
-                            line1 = tp.ReadFields
-                            Chart1.Titles("Date").Text = line1(1)
-                            line1 = tp.ReadFields
-                            Chart1.Titles("Remarks").Text = line1(1)
-                            RemarksLabel.Text = line1(1)
+                            fields = tp.ReadFields
+                            Chart1.Titles("Date").Text = fields(1)
+                            fields = tp.ReadFields
+                            Chart1.Titles("Remarks").Text = fields(1)
+                            RemarksLabel.Text = fields(1)
 
                         End If
                         ' Leaving the loop here skips Rows.Add, so the Axis, Date and Memo lines
@@ -301,7 +301,7 @@ Partial Public Class main
                 dt.Rows.Add(addRow)
             Loop
         Catch ex As Exception
-            line1 = tp.ReadFields
+            fields = tp.ReadFields
         End Try
         tp.Close()
 
