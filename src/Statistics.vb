@@ -17,7 +17,7 @@ Public Class Statistics
         If s.Length > 1 Then fsu = s(1).Length
 
         Dim rowin As Byte
-        Dim i1 As Int32
+        Dim tableRows As Int32
 
         With DataGridView1
             For rowin = 0 To 8
@@ -46,8 +46,8 @@ Public Class Statistics
 
             ' With exactly one row in Table1 every value cell is blanked; any other count shows
             ' the stored strings.
-            i1 = main.DataSet1.Tables("Table1").Rows.Count
-            If i1 = 1 Then
+            tableRows = main.DataSet1.Tables("Table1").Rows.Count
+            If tableRows = 1 Then
                 .Rows(1).Cells(1).Value = ""
                 .Rows(2).Cells(1).Value = ""
                 .Rows(3).Cells(1).Value = ""

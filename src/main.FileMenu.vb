@@ -508,7 +508,7 @@ Partial Public Class main
 
 #Region "Statistics"
     Private Sub StatisticsToolStripMenuItem_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles StatisticsToolStripMenuItem.Click
-        Dim SW As New Statistics
+        Dim StatisticsForm As New Statistics
         Dim TotalX2 As Double
         Dim Decimal_Point As Single
         Dim Decimal_Set As String
@@ -692,7 +692,7 @@ Partial Public Class main
             End Try
 
 
-            SW.ShowDialog(Me)
+            StatisticsForm.ShowDialog(Me)
 
 
         Catch ex2 As Exception
@@ -706,7 +706,7 @@ Partial Public Class main
             S_StdWeightData = "0.0"
             S_CV = "Error"
 
-            SW.ShowDialog(Me)
+            StatisticsForm.ShowDialog(Me)
         End Try
 
     End Sub

@@ -446,13 +446,13 @@ Partial Public Class main
             Timer1.Interval = 100
         End If
     End Sub
-    Dim X As Int16
+    Dim BlinkPhase As Int16
     Private Sub Timer2_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer2.Tick
         If SerialPort1.IsOpen = True Then
-            ' X alternates 0 and 1 on each tick, so the icon blinks while the port is open and
-            ' stays fixed once it closes.
-            X = (X + 1) Mod 2
-            If X = 0 Then
+            ' BlinkPhase alternates 0 and 1 on each tick, so the icon blinks while the port is open
+            ' and stays fixed once it closes.
+            BlinkPhase = (BlinkPhase + 1) Mod 2
+            If BlinkPhase = 0 Then
                 Me.Icon = My.Resources.MISC131
             Else
                 Me.Icon = My.Resources.MISC151
