@@ -13,9 +13,9 @@ Partial Public Class main
     Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
         Dim record0 As DataRow
 
-        Dim buf2, Header, data1, data2, data3, data4, data5, data6, data7, data8, data9, datach As String
+        Dim separatorRun, Header, data1, data2, data3, data4, data5, data6, data7, data8, data9, datach As String
 
-        Dim Commacount, CharCount, stopdata, data6count As String
+        Dim Commacount, CharCount, valueLetters As String
         Dim StartTime As DateTime
 
         Chart1.Titles("Name").Text = ToolStripTextBox5.Text
@@ -53,7 +53,7 @@ Partial Public Class main
 
                 '**** parse 
                 Header = ""
-                CharCount = 0 : buf2 = 0 : Commacount = 0 : stopdata = 0 : data6count = 0
+                CharCount = 0 : separatorRun = 0 : Commacount = 0 : valueLetters = 0
                 data1 = "" : data2 = "" : data3 = "" : data4 = "" : data5 = "" : data6 = "" : data7 = "" : data8 = "" : data9 = ""
                 Dim datalen As Integer = RecvDat2.Length
                 For i As Integer = 1 To datalen
@@ -88,12 +88,12 @@ Partial Public Class main
                                             ' header is not "EC", no letter was kept before, and
                                             ' the value does not end in "9999999". So the "E" in
                                             ' "+9999999E+19" stays inside the value.
-                                            If Header <> "EC" AndAlso data1.Length >= 2 AndAlso data6count <> 1 AndAlso Microsoft.VisualBasic.Right(data1, 7) <> "9999999" Then
+                                            If Header <> "EC" AndAlso data1.Length >= 2 AndAlso valueLetters <> 1 AndAlso Microsoft.VisualBasic.Right(data1, 7) <> "9999999" Then
                                                 data2 = data2 & datach
                                                 Commacount = Commacount + 1
                                             Else
                                                 data1 = data1 & datach
-                                                data6count = data6count + 1
+                                                valueLetters = valueLetters + 1
                                             End If
 
                                         Case Else
@@ -118,9 +118,9 @@ Partial Public Class main
                                     If data2.Length >= 2 Then If Microsoft.VisualBasic.Left(data2, 1) = "," Then data2 = data2.Remove(0, 1)
                                 Case 3
                                     ' After a status token such as ",HI", characters stay in the
-                                    ' unit until a blank or ";" has been seen, because buf2 is
-                                    ' nonzero only after a separator.
-                                    If (Header = "" AndAlso datach = ",") OrElse data2 = "," OrElse ((data1 = ",HI" OrElse data1 = ",LO" OrElse data1 = ",OK" OrElse data1 = ",--") AndAlso buf2 = 0) Then
+                                    ' unit until a blank or ";" has been seen, because separatorRun
+                                    ' is nonzero only after a separator.
+                                    If (Header = "" AndAlso datach = ",") OrElse data2 = "," OrElse ((data1 = ",HI" OrElse data1 = ",LO" OrElse data1 = ",OK" OrElse data1 = ",--") AndAlso separatorRun = 0) Then
                                         data2 = data2 & datach : Commacount = Commacount - 1
                                     Else
                                         data3 = data3 & datach
@@ -182,14 +182,14 @@ Partial Public Class main
                                     If data9.Length >= 2 Then If Microsoft.VisualBasic.Left(data9, 1) = "," Then data9 = data9.Remove(0, 1)
                             End Select
 
-                            buf2 = 0
+                            separatorRun = 0
                         Case " ", ";"  'blank between non-numeric data number
-                            ' A run of blanks or semicolons counts as one separator. buf2 is
-                            ' cleared only by a stored character, so control characters inside a
-                            ' run do not split it.
-                            If buf2 = 0 Then
+                            ' A run of blanks or semicolons counts as one separator.
+                            ' separatorRun is cleared only by a stored character, so control
+                            ' characters inside a run do not split it.
+                            If separatorRun = 0 Then
                                 Commacount = Commacount + 1
-                                buf2 = buf2 + 1
+                                separatorRun = separatorRun + 1
                             End If
                     End Select
                 Next
