@@ -656,13 +656,13 @@ Partial Public Class main
             End Try
 
             Try
-                ' This is the numerator of the sample variance, n·Σx² − (Σx)². It is rounded to
-                ' one digit more than the data, so float noise from equal values gives 0 instead
-                ' of the root of a tiny or negative number. Example: for 1, 2 and 3, 3·14 − 36 =
-                ' 6, and √(6 / (3·2)) = 1.
+                ' This is the numerator of the sample variance, n·Σx² − (Σx)². It has twice the
+                ' data's decimals: a spread of one least digit makes it at least 10^(−2·decimals).
+                ' Below half of that it counts as 0, so float noise from equal values gives 0
+                ' instead of the root of a tiny or negative number. Example: for 1, 2 and 3,
+                ' 3·14 − 36 = 6, and √(6 / (3·2)) = 1.
                 Dim Decimal_Check As Double = DataNum * TotalX2 - TotalWeightData ^ 2
-                Decimal_Check = Decimal_Check.ToString(Decimal_Set & "0")
-                If Decimal_Check = 0 Then
+                If Decimal_Check < 10 ^ (-2 * Decimal_Point) / 2 Then
                     StdWeightData = 0
                     S_StdWeightData = StdWeightData.ToString(Decimal_Set & "0")
                 Else

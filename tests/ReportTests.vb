@@ -69,14 +69,20 @@ Public Class ReportTests
                    Assert.Contains(vbTab & "Total" & vbTab & "6.0" & vbCrLf, copied)
                    Assert.Contains(vbTab & "CV(%)" & vbTab & "50.00" & vbCrLf, copied)
                    Assert.Contains(vbTab & vbTab & "Data(g)" & vbCrLf, copied)
-                   ' With whole numbers alone the standard deviation still has one decimal.
-                   Ui.Drop(f, Ui.CsvFile(",", ".csv", "1", "2", "3"))
-                   Ui.WhenShown(Of Statistics)(Sub(w)
-                                                   shown = Enumerable.Range(1, 8).Select(Function(r) CStr(w.DataGridView1.Rows(r).Cells(1).Value)).ToArray()
-                                                   w.Close()
-                                               End Sub)
-                   f.StatisticsToolStripMenuItem.PerformClick()
-                   Assert.Equal({"3", "6", "3", "1", "2", "2", "1.0", "50.00"}, shown)
+                   ' With whole numbers alone the standard deviation still has one decimal; a spread of one
+                   ' least digit is not rounded away; equal readings give 0, also where float noise leaves
+                   ' n·Σx² − (Σx)² below 0 (three readings of 12.33).
+                   For Each c In {({"1", "2", "3"}, {"3", "6", "3", "1", "2", "2", "1.0", "50.00"}),
+                                  ({"12.34", "12.36"}, {"2", "24.70", "12.36", "12.34", "0.02", "12.35", "0.014", "0.11"}),
+                                  ({"12.33", "12.33", "12.33"}, {"3", "36.99", "12.33", "12.33", "0.00", "12.33", "0.000", "0.00"})}
+                       Ui.Drop(f, Ui.CsvFile(",", ".csv", c.Item1))
+                       Ui.WhenShown(Of Statistics)(Sub(w)
+                                                       shown = Enumerable.Range(1, 8).Select(Function(r) CStr(w.DataGridView1.Rows(r).Cells(1).Value)).ToArray()
+                                                       w.Close()
+                                                   End Sub)
+                       f.StatisticsToolStripMenuItem.PerformClick()
+                       Assert.Equal(c.Item2, shown)
+                   Next
                End Sub)
     End Sub
 
