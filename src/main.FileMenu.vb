@@ -666,7 +666,7 @@ Partial Public Class main
                     StdWeightData = 0
                     S_StdWeightData = StdWeightData.ToString(Decimal_Set & "0")
                 Else
-                    StdWeightData = Math.Sqrt((DataNum * TotalX2 - TotalWeightData ^ 2) / (DataNum * (DataNum - 1)))
+                    StdWeightData = Math.Sqrt(Decimal_Check / (DataNum * (DataNum - 1)))
                     S_StdWeightData = StdWeightData.ToString(Decimal_Set & "0")
                 End If
             Catch ex As Exception
